@@ -45,7 +45,7 @@ Public Class Form1
             For Each drive As IO.DriveInfo In My.Computer.FileSystem.Drives
                 ' Root "C:\" becomes "C:". Drive arguments are compared in this two-character form
                 ' below.
-                masterDeviceArray.Add(drive.RootDirectory.FullName.Remove(2, 1))
+                masterDeviceArray.Add(Strings.Left(drive.RootDirectory.FullName, 2))
             Next
 
 
@@ -63,10 +63,10 @@ std:
                 'läs in filer och mappar
                 Dim tv As New TreeView
 
-                ' A parent name longer than 3 characters is taken as an ordinary folder. Otherwise
-                ' the parent is treated as a drive root such as "C:\" and labelled with its volume
-                ' label, e.g. "Go up to Data (C:)".
-                If My.Computer.FileSystem.GetDirectoryInfo(str).Parent.Name.Count > 3 Then
+                ' A parent that has a parent of its own is an ordinary folder. Otherwise the parent
+                ' is a drive root such as "C:\" and labelled with its volume label, e.g. "Go up to
+                ' Data (C:)".
+                If My.Computer.FileSystem.GetDirectoryInfo(str).Parent.Parent IsNot Nothing Then
                     Dim tn As New TreeNode
                     tn.Text = "Go up to " & My.Computer.FileSystem.GetDirectoryInfo(str).Parent.Name
                     tn.Tag = My.Computer.FileSystem.GetDirectoryInfo(str).Parent.FullName
@@ -115,6 +115,8 @@ std:
                     Dim lvwfil As New ListViewItem
                     lvwfil.Text = node.Text
                     lvwfil.Tag = node.Tag
+                    lvwfil.Font = New System.Drawing.Font(My.Settings.AppearanceFont.Name, SystemFonts.CaptionFont.Size)
+                    lvwfil.ForeColor = My.Settings.AppearanceFontColor
                     ' Magenta marks a "Go up" node. Its italic font is also what the context menu
                     ' uses to count it as a folder.
                     If node.ForeColor = Color.Magenta Then
@@ -224,8 +226,8 @@ std:
                     Next
                 Else
                     ' Removing the third character turns "D:\" into "D:" to match the list built
-                    ' above. An argument shorter than 3 characters throws here.
-                    If masterDeviceArray.Contains(str.Remove(2, 1)) Then
+                    ' above. An argument shorter than 3 characters is not a drive.
+                    If str.Length > 2 AndAlso masterDeviceArray.Contains(str.Remove(2, 1)) Then
 
                         ' Ladda en enhet
                         '--------------------------------

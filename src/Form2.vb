@@ -11,6 +11,8 @@ Public Class Form2
     ''' forces a resize so the frame is redrawn without the edge.
     ''' </summary>
     Private Sub RemoveMdiBorder()
+        ' Where User32 lacks these calls (not Windows) the edge stays.
+        On Error Resume Next
         Dim ctlMDI As Control
         For Each ctlMDI In Me.Controls
             If TypeOf ctlMDI Is MdiClient Then
