@@ -100,6 +100,17 @@ Public Class PopupTests
     End Sub
 
     <Fact>
+    Public Sub RightClickOnlyOpensTheMenu()
+        Starta(dir)
+        Välj("run.sh")
+        Anropa(Lista, "OnMouseDown", New MouseEventArgs(MouseButtons.Right, 1, 10, 10, 0))
+        Anropa(Lista, "OnItemActivate", EventArgs.Empty)
+        Threading.Thread.Sleep(500)
+        Assert.False(File.Exists(Path.Combine(dir, "ran")))
+        Assert.False(MyProject.Forms.Form1.Timer2.Enabled)
+    End Sub
+
+    <Fact>
     Public Sub AltClickOpensAFolderAsANewList()
         Starta(dir)
         Dim args = FångaOmstart()
