@@ -14,6 +14,8 @@ Public Class iconsPage
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        newIcon.ShowDialog()
+        Using dialog As New newIcon
+            dialog.ShowDialog()
+        End Using
     End Sub
 End Class

@@ -1,7 +1,7 @@
 ''' <summary>The Custom icons page and the newIcon dialog it opens.</summary>
 Public Class IconsTests
     Private ReadOnly ikon As String = Path.Combine(NyMapp("icons"), "blue.ico")
-    Private ReadOnly mapp As String = Path.Combine(MyProject.Application.Info.DirectoryPath, "Custom icons")
+    Private ReadOnly mapp As String = Path.Combine(Path.GetDirectoryName(GetType(CymeRia.Form1).Assembly.Location), "Custom icons")
 
     Public Sub New()
         File.WriteAllBytes(ikon, {0, 0, 1, 0})
@@ -13,14 +13,14 @@ Public Class IconsTests
         Dim message As String = Nothing
         Dim t As New Timer With {.Interval = 50}
         AddHandler t.Tick, Sub()
-                               Dim dialog = MyProject.Forms.newIcon
-                               If Not dialog.Visible Then Return
+                               Dim dialog = Application.OpenForms.OfType(Of newIcon).FirstOrDefault
+                               If dialog Is Nothing Then Return
                                t.Stop()
                                dialog.TextBox1.Text = name
                                dialog.TextBox2.Text = icon
                                dialog.CheckBox1.Checked = library
                                message = Felruta(Sub() dialog.Button4.PerformClick())
-                               If dialog.Visible Then dialog.Close()
+                               If Not dialog.IsDisposed Then dialog.Close()
                            End Sub
         t.Start()
         page.Button1.PerformClick()

@@ -25,7 +25,6 @@ Friend Module Omgivning
         MyProject.Forms.Form1 = Nothing
         MyProject.Forms.Form2 = Nothing
         MyProject.Forms.OptionsPage = Nothing
-        MyProject.Forms.newIcon = Nothing
         MyProject.Forms.Form3.Show()
         Application.DoEvents()
     End Sub
