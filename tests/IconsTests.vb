@@ -11,20 +11,15 @@ Public Class IconsTests
     ''' <summary>Opens newIcon from the page as the user does, fills it and clicks Add icon; gives the error shown, if any.</summary>
     Private Shared Function LäggTill(ByVal page As iconsPage, ByVal name As String, ByVal icon As String, ByVal library As Boolean) As String
         Dim message As String = Nothing
-        Dim t As New Timer With {.Interval = 50}
-        AddHandler t.Tick, Sub()
-                               Dim dialog = Application.OpenForms.OfType(Of newIcon).FirstOrDefault
-                               If dialog Is Nothing Then Return
-                               t.Stop()
-                               dialog.TextBox1.Text = name
-                               dialog.TextBox2.Text = icon
-                               dialog.CheckBox1.Checked = library
-                               message = Felruta(Sub() dialog.Button4.PerformClick())
-                               If Not dialog.IsDisposed Then dialog.Close()
-                           End Sub
-        t.Start()
-        page.Button1.PerformClick()
-        t.Dispose()
+        Medan(Function(f) TypeOf f Is newIcon,
+              Sub(f)
+                  Dim dialog As newIcon = f
+                  dialog.TextBox1.Text = name
+                  dialog.TextBox2.Text = icon
+                  dialog.CheckBox1.Checked = library
+                  message = Felruta(Sub() dialog.Button4.PerformClick())
+                  If Not dialog.IsDisposed Then dialog.Close()
+              End Sub, Sub() page.Button1.PerformClick())
         Return message
     End Function
 

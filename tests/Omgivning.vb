@@ -29,22 +29,28 @@ Friend Module Omgivning
         Application.DoEvents()
     End Sub
 
-    ''' <summary>Runs the action and gives the text of the message box it shows (Nothing if none), closing it.</summary>
-    Friend Function Felruta(ByVal action As Action) As String
-        Dim text As String = Nothing
+    ''' <summary>Runs the action; the first form it opens that hitta picks is handed to svara.</summary>
+    Friend Sub Medan(ByVal hitta As Func(Of Form, Boolean), ByVal svara As Action(Of Form), ByVal action As Action)
         Dim t As New Timer With {.Interval = 50}
         AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms
-                                   If f.GetType.Name = "MessageBoxForm" Then
-                                       text = f.GetType.GetField("msgbox_text", Dold).GetValue(f)
-                                       f.Close()
-                                       Exit For
-                                   End If
-                               Next
+                               Dim f = Application.OpenForms.Cast(Of Form).FirstOrDefault(hitta)
+                               If f Is Nothing Then Return
+                               t.Stop()
+                               svara(f)
                            End Sub
         t.Start()
         action()
         t.Dispose()
+    End Sub
+
+    ''' <summary>Runs the action and gives the text of the message box it shows (Nothing if none), closing it.</summary>
+    Friend Function Felruta(ByVal action As Action) As String
+        Dim text As String = Nothing
+        Medan(Function(f) f.GetType.Name = "MessageBoxForm",
+              Sub(f)
+                  text = f.GetType.GetField("msgbox_text", Dold).GetValue(f)
+                  f.Close()
+              End Sub, action)
         Return text
     End Function
 

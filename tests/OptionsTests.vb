@@ -9,14 +9,7 @@ Public Class OptionsTests
             Dim page = MyProject.Forms.OptionsPage
             Assert.Equal({1, 0, 0}, {page.ComboBox3.SelectedIndex, page.ComboBox2.SelectedIndex, page.ComboBox5.SelectedIndex})
             page.PictureBox1.BackColor = Color.Red
-            Dim t As New Timer With {.Interval = 50}
-            AddHandler t.Tick, Sub()
-                                   Dim dialog = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f.Modal)
-                                   If dialog IsNot Nothing Then t.Stop() : dialog.DialogResult = DialogResult.OK
-                               End Sub
-            t.Start()
-            Anropa(page.PictureBox1, "OnClick", EventArgs.Empty)
-            t.Dispose()
+            Medan(Function(f) f.Modal, Sub(f) f.DialogResult = DialogResult.OK, Sub() Anropa(page.PictureBox1, "OnClick", EventArgs.Empty))
             page.NumericUpDown1.Value = 400
             page.CheckBox1.Checked = False
             page.NumericUpDown2.Value = 300
