@@ -49,7 +49,7 @@ Public Class Form1
             Next
 
 
-            If My.Computer.FileSystem.DirectoryExists(str) Then
+            If My.Computer.FileSystem.DirectoryExists(str) AndAlso My.Computer.FileSystem.GetDirectoryInfo(str).Parent IsNot Nothing Then
 ' Target of the GoTo below: a file argument is shown as its containing folder.
 std:
                 ' ladda stack
@@ -74,7 +74,7 @@ std:
                     tv.Nodes.Add(tn)
                 Else
                     Dim tn As New TreeNode
-                    tn.Text = "Go up to " & My.Computer.FileSystem.GetDriveInfo(My.Computer.FileSystem.GetDirectoryInfo(str).Parent.FullName).VolumeLabel & " (" & My.Computer.FileSystem.GetDirectoryInfo(str).Parent.FullName.Remove(2, 1) & ")"
+                    tn.Text = "Go up to " & My.Computer.FileSystem.GetDriveInfo(My.Computer.FileSystem.GetDirectoryInfo(str).Parent.FullName).VolumeLabel & " (" & Strings.Left(My.Computer.FileSystem.GetDirectoryInfo(str).Parent.FullName, 2) & ")"
                     tn.Tag = My.Computer.FileSystem.GetDirectoryInfo(str).Parent.FullName
                     tn.ForeColor = Color.Magenta
                     tv.Nodes.Add(tn)
@@ -198,7 +198,7 @@ std:
                             Dim treenode As New TreeNode
                             ' A drive that is not ready throws on VolumeLabel. The catch skips
                             ' that drive.
-                            treenode.Text = drive.VolumeLabel & " (" & drive.Name.Remove(2, 1) & ")"
+                            treenode.Text = drive.VolumeLabel & " (" & Strings.Left(drive.Name, 2) & ")"
                             treenode.Tag = drive.RootDirectory.FullName
                             tv.Nodes.Add(treenode)
                         Catch
@@ -226,13 +226,14 @@ std:
                     Next
                 Else
                     ' Removing the third character turns "D:\" into "D:" to match the list built
-                    ' above. An argument shorter than 3 characters is not a drive.
-                    If str.Length > 2 AndAlso masterDeviceArray.Contains(str.Remove(2, 1)) Then
+                    ' above. An argument shorter than 3 characters is not a drive, unless it is a
+                    ' root folder such as "/", which the folder branch left to this one.
+                    If (str.Length > 2 AndAlso masterDeviceArray.Contains(str.Remove(2, 1))) OrElse My.Computer.FileSystem.DirectoryExists(str) Then
 
                         ' Ladda en enhet
                         '--------------------------------
 
-                        str = str.Remove(2, 1)
+                        str = Strings.Left(str, 2)
 
                         loadsuccess = True
                         Dim LG As New ListViewGroup

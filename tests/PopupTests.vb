@@ -69,6 +69,21 @@ Public Class PopupTests
     End Sub
 
     <Fact>
+    Public Sub FolderUnderTheRootGoesUpToTheRootThenToComputer()
+        ' Each "Go up" tag is started as Alt+click relaunches it.
+        Dim top = "/" & dir.Split("/"c)(1)
+        Starta(top)
+        Assert.Equal({"Go up to / (/)", "/"}, {Lista.Items(0).Text, Lista.Items(0).Tag})
+        Starta(Lista.Items(0).Tag)
+        Assert.Equal({"/ (/)"}, Grupper)
+        Assert.Equal({"Go up to Computer", "##COMPUTER##"}, {Lista.Items(0).Text, Lista.Items(0).Tag})
+        Assert.Contains(Lista.Items.Cast(Of ListViewItem), Function(i) i.Tag = top)
+        Starta(Lista.Items(0).Tag)
+        Assert.Equal({"Computer"}, Grupper)
+        Assert.Equal({"/ (/)"}, Lista.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
+    End Sub
+
+    <Fact>
     Public Sub SavedJumplistWithShortNameOpens()
         File.WriteAllText(StackFil, vbCrLf & "<stack name=""TV"">" & vbCrLf & "<param name=""Notes"" value=""" & dir & "/notes.txt"">")
         Starta("TV")
