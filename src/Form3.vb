@@ -9,6 +9,17 @@ Public Class Form3
             ' Creates an empty list file so the reader below has something to open.
             My.Computer.FileSystem.WriteAllText(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData & "\Stack.dll", "", True)
         End If
+        ' Under Mono a list that is closing saves the settings by rewriting user.config in place, so
+        ' a list started from it can find the file empty or half written. The settings are read
+        ' again every 100 ms, two seconds at most, before loadSettings reads them as before.
+        For försök As Integer = 1 To 20
+            Try
+                Dim font As Font = My.Settings.AppearanceFont
+                Exit For
+            Catch ex As Configuration.ConfigurationErrorsException
+                Threading.Thread.Sleep(100)
+            End Try
+        Next
         loadSettings()
         ' Moved off screen so this start-up form is not seen before Shown closes it.
         Me.Location = New Drawing.Point(3000, 3000)

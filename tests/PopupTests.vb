@@ -84,6 +84,21 @@ Public Class PopupTests
     End Sub
 
     <Fact>
+    Public Sub ListWaitsForASettingsFileThatAClosingListIsRewriting()
+        ' As a closing list saves under Mono: the file is emptied, then written whole again.
+        Starta(dir)
+        MySettings.Default.Save()
+        Dim fil = Directory.GetFiles(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "user.config", SearchOption.AllDirectories).Single
+        Dim hel = File.ReadAllText(fil)
+        File.WriteAllText(fil, "")
+        MySettings.Default.Reload()
+        Using t As New Threading.Timer(Sub() File.WriteAllText(fil, hel), Nothing, 500, Threading.Timeout.Infinite)
+            Starta(dir)
+        End Using
+        Assert.Equal({"proj"}, Grupper)
+    End Sub
+
+    <Fact>
     Public Sub SavedJumplistWithShortNameOpens()
         File.WriteAllText(StackFil, vbCrLf & "<stack name=""TV"">" & vbCrLf & "<param name=""Notes"" value=""" & dir & "/notes.txt"">")
         Starta("TV")
