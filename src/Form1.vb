@@ -153,7 +153,8 @@ std:
                             ' the small icon of the .ico file.
                             Dim lResult = SHGetFileInfo(customicon, 0%, shinfo, System.Runtime.InteropServices.Marshal.SizeOf(shinfo), &H101)
                             Dim dd As Icon
-                            dd = Icon.FromHandle(shinfo.hIcon)
+                            dd = Icon.FromHandle(shinfo.hIcon).Clone()
+                            IconReader.DestroyIcon(shinfo.hIcon)
                             Ikon = dd
                         Else
                             ' Anything that is not an existing file is treated as a folder and
@@ -249,7 +250,7 @@ std:
                         treenode.ForeColor = Color.Magenta
                         tv.Nodes.Add(treenode)
 
-                        For Each directoryn As String In My.Computer.FileSystem.GetDirectories(str)
+                        For Each directoryn As String In My.Computer.FileSystem.GetDirectories(My.Computer.FileSystem.GetDriveInfo(str).RootDirectory.FullName)
                             Dim files As FileAttributes = My.Computer.FileSystem.GetDirectoryInfo(directoryn).Attributes
                             If (files And FileAttributes.Encrypted) > 0 Or (files And FileAttributes.Hidden) > 0 Or (files And FileAttributes.System) > 0 Or (files And FileAttributes.Temporary) > 0 Then
                             Else
@@ -260,7 +261,7 @@ std:
                             End If
                         Next
 
-                        For Each directory As String In My.Computer.FileSystem.GetFiles(str)
+                        For Each directory As String In My.Computer.FileSystem.GetFiles(My.Computer.FileSystem.GetDriveInfo(str).RootDirectory.FullName)
                             Dim files As fileattributes = My.Computer.FileSystem.GetFileInfo(directory).Attributes
                             If (files And FileAttributes.Encrypted) > 0 Or (files And FileAttributes.Hidden) > 0 Or (files And FileAttributes.System) > 0 Or (files And FileAttributes.Temporary) > 0 Then
                             Else
@@ -308,7 +309,8 @@ std:
                                     shinfo.szTypeName = New String(Chr(0), 80)
                                     Dim lResult = SHGetFileInfo(customicon, 0%, shinfo, System.Runtime.InteropServices.Marshal.SizeOf(shinfo), &H101)
                                     Dim dd As Icon
-                                    dd = Icon.FromHandle(shinfo.hIcon)
+                                    dd = Icon.FromHandle(shinfo.hIcon).Clone()
+                                    IconReader.DestroyIcon(shinfo.hIcon)
                                     Ikon = dd
                                 Else
                                     If My.Computer.FileSystem.FileExists(lvwfil.Tag) Then
@@ -374,7 +376,8 @@ std:
                                             shinfo.szTypeName = New String(Chr(0), 80)
                                             Dim lResult = SHGetFileInfo(customicon, 0%, shinfo, System.Runtime.InteropServices.Marshal.SizeOf(shinfo), &H101)
                                             Dim dd As Icon
-                                            dd = Icon.FromHandle(shinfo.hIcon)
+                                            dd = Icon.FromHandle(shinfo.hIcon).Clone()
+                                            IconReader.DestroyIcon(shinfo.hIcon)
                                             Ikon = dd
                                         Else
                                             If My.Computer.FileSystem.FileExists(lvwfil.Tag) Then
@@ -584,11 +587,12 @@ std:
             Try
                 ' Shell runs executables. Anything it cannot run, such as a folder or a document,
                 ' is handed to Process.Start instead.
-                Shell(ListView1.SelectedItems(i).Tag, AppWinStyle.NormalFocus, False, -1)
+                Shell("""" & ListView1.SelectedItems(i).Tag & """", AppWinStyle.NormalFocus, False, -1)
             Catch
                 Try
                     Process.Start(ListView1.SelectedItems(i).Tag)
-                Catch
+                Catch ex As Exception
+                    errorMsg(ex.Message, False)
                 End Try
             End Try
         Next
@@ -608,11 +612,11 @@ std:
                     If directory.StartsWith("known") Then
                         paths &= " """ & KnownFolderHelper.FromParsingName(directory).Path & """"
                     Else
-                        paths &= " """ & directory & """"
+                        paths &= " """ & directory & If(directory.EndsWith("\"), "\", "") & """"
                     End If
                 Next
             Else
-                paths += " """ + Item.Tag + Chr(34)
+                paths += " """ + Item.Tag + If(Item.Tag.EndsWith("\"), "\", "") + Chr(34)
             End If
 
         Next
@@ -662,6 +666,7 @@ std:
                 getLibraryDirectories.Add(libraryreader.ReadElementContentAsString())
             End If
         End While
+        libraryreader.Close()
     End Function
 
     Private Sub Timer2_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer2.Tick

@@ -33,10 +33,10 @@ Public Class Form3
         Dim i As Integer = 0
         Dim dblCol As New Collection()
         Try
-            ' This loop has no exit test. It stops only when the reader throws, and the empty
-            ' Catch ends the read.
+            ' The loop stops at the end of the file, or when the reader throws (the saved file
+            ' leaves its elements open), and the empty Catch ends the read.
             Do
-                xtr.Read()
+                If Not xtr.Read() Then Exit Do
                 If xtr.Name = "stack" Then
                     i = i + 1
                     Dim trParent As New TreeNode

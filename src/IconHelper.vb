@@ -20,7 +20,7 @@ Namespace Etier.IconHelper
         Private Const FILE_ATTRIBUTE_DIRECTORY As Integer = &H10
         Private Const FILE_ATTRIBUTE_NORMAL As Integer = &H80
 
-        Private Declare Function DestroyIcon Lib "user32.dll" (ByVal hIcon As IntPtr) As Boolean
+        Friend Declare Function DestroyIcon Lib "user32.dll" (ByVal hIcon As IntPtr) As Boolean
 
         Public Shared Function GetFileIcon(ByVal name As String, ByVal size As IconSize, ByVal linkOverlay As Boolean) As Icon
             Dim flags As Integer = Form1.SHGFI_ICON Or SHGFI_USEFILEATTRIBUTES Or size

@@ -36,8 +36,9 @@ Public Class newIcon
                     ' "music.library-ms.ico".
                     My.Computer.FileSystem.CopyFile(TextBox2.Text, "Custom icons\" + TextBox1.Text.ToLower + ".library-ms.ico")
                 End If
-            Catch
-                Form1.errorMsg("A custom icon for that file or folder already exists.", False)
+            Catch ex As Exception
+                ' Only a plain IOException means that the icon file exists; other errors are shown as they are.
+                Form1.errorMsg(If(ex.GetType Is GetType(IO.IOException), "A custom icon for that file or folder already exists.", ex.Message), False)
                 Exit Sub
             End Try
             Dim li As New ListViewItem

@@ -105,6 +105,10 @@ Public Class PopupTests
         Assert.Equal({"TV"}, Grupper)
         Assert.Equal("Notes", Lista.Items(0).Text)
         Assert.Equal(dir & "/notes.txt", Lista.Items(0).Tag)
+        ' A well-formed file ends the read at its end.
+        File.WriteAllText(StackFil, "<stacks><stack name=""TV""/><param name=""Notes"" value=""" & dir & "/notes.txt""/></stacks>")
+        Starta("TV")
+        Assert.Equal("Notes", Lista.Items(0).Text)
     End Sub
 
     <Fact>
@@ -127,6 +131,18 @@ Public Class PopupTests
         Vänta(Path.Combine(dir, "ran"))
         Assert.True(File.Exists(Path.Combine(dir, "ran")))
         Assert.True(MyProject.Forms.Form1.Timer2.Enabled)
+        ' In a folder with a space in its name, the script runs, not a file named as the path's first part.
+        File.Delete(Path.Combine(dir, "ran"))
+        Dim box = Path.Combine(dir, "tool box")
+        Directory.CreateDirectory(box)
+        File.Copy(Path.Combine(dir, "run.sh"), Path.Combine(box, "run.sh"))
+        File.WriteAllText(Path.Combine(dir, "tool"), "#!/bin/sh" & vbLf)
+        Process.Start("chmod", "+x """ & dir & "/tool"" """ & box & "/run.sh""").WaitForExit()
+        Starta(box)
+        Välj("run.sh")
+        Anropa(Lista, "OnItemActivate", EventArgs.Empty)
+        Vänta(Path.Combine(dir, "ran"))
+        Assert.True(File.Exists(Path.Combine(dir, "ran")))
     End Sub
 
     <Fact>
