@@ -9,7 +9,7 @@ Public Class PopupTests
         Directory.CreateDirectory(Path.Combine(dir, "sub2"))
         File.WriteAllText(Path.Combine(dir, "notes.txt"), "hi")
         File.WriteAllText(Path.Combine(dir, ".hidden"), "")
-        File.WriteAllText(Path.Combine(dir, "run.sh"), "#!/bin/sh" & vbLf & "touch """ & dir & "/ran""" & vbLf)
+        File.WriteAllText(Path.Combine(dir, "run.sh"), "#!/bin/sh" & vbLf & "echo ran > """ & dir & "/ran""" & vbLf)
         Process.Start("chmod", "+x """ & dir & "/run.sh""").WaitForExit()
         MySettings.Default.Reset()
     End Sub
