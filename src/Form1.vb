@@ -1,4 +1,4 @@
-Imports CymeRia.Etier.IconHelper, Microsoft.WindowsAPICodePack.Shell, System.IO, System.xml, System.Drawing, System.Drawing.Text
+Imports CymeRia.Etier.IconHelper, Microsoft.WindowsAPICodePack.Shell, System.IO, System.Xml, System.Drawing, System.Drawing.Text
 ''' <summary>
 ''' Popup list for one or more folders, drives or the drive list. Browsing deeper starts a new
 ''' process rather than reusing this window.
@@ -94,14 +94,14 @@ std:
 
                 ' A file whose attributes cannot be read is skipped without stopping the rest of
                 ' the listing.
-                For Each diretoryf As String In My.Computer.FileSystem.GetFiles(str)
+                For Each directoryf As String In My.Computer.FileSystem.GetFiles(str)
                     Try
-                        Dim filef As fileattributes = My.Computer.FileSystem.GetFileInfo(diretoryf).Attributes
+                        Dim filef As FileAttributes = My.Computer.FileSystem.GetFileInfo(directoryf).Attributes
                         If (filef And FileAttributes.Encrypted) > 0 Or (filef And FileAttributes.Hidden) > 0 Or (filef And FileAttributes.System) > 0 Or (filef And FileAttributes.Temporary) > 0 Then
                         Else
                             Dim treenode As New TreeNode
-                            treenode.Text = My.Computer.FileSystem.GetFileInfo(diretoryf).Name
-                            treenode.Tag = diretoryf
+                            treenode.Text = My.Computer.FileSystem.GetFileInfo(directoryf).Name
+                            treenode.Tag = directoryf
                             tv.Nodes.Add(treenode)
                         End If
                     Catch
@@ -261,13 +261,13 @@ std:
                             End If
                         Next
 
-                        For Each directory As String In My.Computer.FileSystem.GetFiles(My.Computer.FileSystem.GetDriveInfo(str).RootDirectory.FullName)
-                            Dim files As fileattributes = My.Computer.FileSystem.GetFileInfo(directory).Attributes
-                            If (files And FileAttributes.Encrypted) > 0 Or (files And FileAttributes.Hidden) > 0 Or (files And FileAttributes.System) > 0 Or (files And FileAttributes.Temporary) > 0 Then
+                        For Each directoryf As String In My.Computer.FileSystem.GetFiles(My.Computer.FileSystem.GetDriveInfo(str).RootDirectory.FullName)
+                            Dim filef As FileAttributes = My.Computer.FileSystem.GetFileInfo(directoryf).Attributes
+                            If (filef And FileAttributes.Encrypted) > 0 Or (filef And FileAttributes.Hidden) > 0 Or (filef And FileAttributes.System) > 0 Or (filef And FileAttributes.Temporary) > 0 Then
                             Else
                                 Dim treenode2 As New TreeNode
-                                treenode2.Text = My.Computer.FileSystem.GetFileInfo(directory).Name
-                                treenode2.Tag = directory
+                                treenode2.Text = My.Computer.FileSystem.GetFileInfo(directoryf).Name
+                                treenode2.Tag = directoryf
                                 tv.Nodes.Add(treenode2)
                             End If
                         Next
