@@ -21,7 +21,7 @@ Public Class Form1
         Public szTypeName As String
     End Structure
     ''' <summary>
-    ''' These flags combine into the &amp;H101 passed to SHGetFileInfo below.
+    ''' Flags for SHGetFileInfo below: SHGFI_ICON Or SHGFI_SMALLICON asks for the small icon.
     ''' </summary>
     Public Const SHGFI_ICON As Integer = &H100
     Public Const SHGFI_SMALLICON As Integer = &H1
@@ -111,7 +111,6 @@ std:
                 ' läs in som objekt
 
                 For Each node As TreeNode In tv.Nodes
-                    Dim Ikoner As New ImageList
                     Dim lvwfil As New ListViewItem
                     lvwfil.Text = node.Text
                     lvwfil.Tag = node.Tag
@@ -149,13 +148,10 @@ std:
                             ' 80 in SHFILEINFO.
                             shinfo.szDisplayName = New String(Chr(0), 260)
                             shinfo.szTypeName = New String(Chr(0), 80)
-                            ' &H101 is SHGFI_ICON Or SHGFI_SMALLICON (&H100 Or &H1). This gives
-                            ' the small icon of the .ico file.
-                            Dim lResult = SHGetFileInfo(customicon, 0%, shinfo, System.Runtime.InteropServices.Marshal.SizeOf(shinfo), &H101)
-                            Dim dd As Icon
-                            dd = Icon.FromHandle(shinfo.hIcon).Clone()
+                            ' SHGFI_ICON Or SHGFI_SMALLICON gives the small icon of the .ico file.
+                            SHGetFileInfo(customicon, 0%, shinfo, System.Runtime.InteropServices.Marshal.SizeOf(shinfo), SHGFI_ICON Or SHGFI_SMALLICON)
+                            Ikon = Icon.FromHandle(shinfo.hIcon).Clone()
                             IconReader.DestroyIcon(shinfo.hIcon)
-                            Ikon = dd
                         Else
                             ' Anything that is not an existing file is treated as a folder and
                             ' gets a trailing backslash for the folder icon lookup.
@@ -209,7 +205,6 @@ std:
                     ' läs in som objekt
 
                     For Each node As TreeNode In tv.Nodes
-                        Dim Ikoner As New ImageList
                         Dim lvwfil As New ListViewItem
                         lvwfil.Text = node.Text
                         lvwfil.Tag = node.Tag
@@ -218,11 +213,7 @@ std:
                         End If
                         lvwfil.Group = LG
                         lvwfil.ImageIndex = ListView1.Items.Count
-                        Dim Ikon As Icon
-
-                        Ikon = My.Resources.dmdskres_362
-
-                        ImageList1.Images.Add(Ikon)
+                        ImageList1.Images.Add(My.Resources.dmdskres_362)
                         ListView1.Items.Add(lvwfil)
                     Next
                 Else
@@ -275,7 +266,6 @@ std:
                         ' läs in som objekt
 
                         For Each node As TreeNode In tv.Nodes
-                            Dim Ikoner As New ImageList
                             Dim lvwfil As New ListViewItem
                             lvwfil.Text = node.Text
                             lvwfil.Tag = node.Tag
@@ -307,11 +297,9 @@ std:
 
                                     shinfo.szDisplayName = New String(Chr(0), 260)
                                     shinfo.szTypeName = New String(Chr(0), 80)
-                                    Dim lResult = SHGetFileInfo(customicon, 0%, shinfo, System.Runtime.InteropServices.Marshal.SizeOf(shinfo), &H101)
-                                    Dim dd As Icon
-                                    dd = Icon.FromHandle(shinfo.hIcon).Clone()
+                                    SHGetFileInfo(customicon, 0%, shinfo, System.Runtime.InteropServices.Marshal.SizeOf(shinfo), SHGFI_ICON Or SHGFI_SMALLICON)
+                                    Ikon = Icon.FromHandle(shinfo.hIcon).Clone()
                                     IconReader.DestroyIcon(shinfo.hIcon)
-                                    Ikon = dd
                                 Else
                                     If My.Computer.FileSystem.FileExists(lvwfil.Tag) Then
 
@@ -350,7 +338,6 @@ std:
                                 ' läs in som objekt
 
                                 For Each node As TreeNode In TN.Nodes
-                                    Dim Ikoner As New ImageList
                                     Dim lvwfil As New ListViewItem
                                     lvwfil.Text = node.Text
                                     lvwfil.Tag = node.Tag
@@ -374,11 +361,9 @@ std:
 
                                             shinfo.szDisplayName = New String(Chr(0), 260)
                                             shinfo.szTypeName = New String(Chr(0), 80)
-                                            Dim lResult = SHGetFileInfo(customicon, 0%, shinfo, System.Runtime.InteropServices.Marshal.SizeOf(shinfo), &H101)
-                                            Dim dd As Icon
-                                            dd = Icon.FromHandle(shinfo.hIcon).Clone()
+                                            SHGetFileInfo(customicon, 0%, shinfo, System.Runtime.InteropServices.Marshal.SizeOf(shinfo), SHGFI_ICON Or SHGFI_SMALLICON)
+                                            Ikon = Icon.FromHandle(shinfo.hIcon).Clone()
                                             IconReader.DestroyIcon(shinfo.hIcon)
-                                            Ikon = dd
                                         Else
                                             If My.Computer.FileSystem.FileExists(lvwfil.Tag) Then
 

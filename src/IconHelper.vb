@@ -38,7 +38,7 @@ Namespace Etier.IconHelper
         Private Shared Function shellIcon(ByVal path As String, ByVal attributes As Integer, ByVal flags As Integer) As Icon
             Dim shinfo As New Form1.SHFILEINFO
             Form1.SHGetFileInfo(path, attributes, shinfo, Runtime.InteropServices.Marshal.SizeOf(shinfo), flags)
-            Dim ikon As Icon = CType(Icon.FromHandle(shinfo.hIcon).Clone(), Icon)
+            Dim ikon As Icon = Icon.FromHandle(shinfo.hIcon).Clone()
             DestroyIcon(shinfo.hIcon)
             Return ikon
         End Function
