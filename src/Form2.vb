@@ -102,11 +102,10 @@ Public Class Form2
                     For j As Integer = 0 To TreeView1.Nodes(i).Nodes.Count - 1
                         dblArray(j) = tabbPage.Label2.Text & "<param name=""" & nyPage.översätt(False, TreeView1.Nodes(i).Nodes(j).Text) & """ value=""" & nyPage.översätt(False, TreeView1.Nodes(i).Nodes(j).Tag) & """>"
                     Next
-                    Dim s1 As String = s
                     For Each s2 As String In dblArray
-                        s1 = s1 & s2
+                        s = s & s2
                     Next
-                    My.Computer.FileSystem.WriteAllText(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData & "\Stack.dll", s1, True)
+                    My.Computer.FileSystem.WriteAllText(My.Computer.FileSystem.SpecialDirectories.CurrentUserApplicationData & "\Stack.dll", s, True)
                 Catch
                     Form1.errorMsg("Error while changing jumplist properties.", False)
                 End Try
